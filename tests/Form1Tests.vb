@@ -21,7 +21,7 @@ Public Class Form1Tests
 
     ' Writes the XML as the program reads it and clicks Load... on a shown Form1.
     Private Function Load(root As String, originalFileName As String, mustCreateFile As Boolean) As Form1
-        File.WriteAllText("image.xml", "<" & root & " OriginalFileName=""" & originalFileName & """>" &
+        File.WriteAllText("image.xml", "<" & root & If(originalFileName Is Nothing, "", " OriginalFileName=""" & originalFileName & """") & ">" &
                           BitConverter.ToString(jpegBytes).Replace("-", "") & "</" & root & ">")
         Dim form As New Form1()
         form.Show()
@@ -42,6 +42,14 @@ Public Class Form1Tests
     Public Sub CheckedWritesTheBytesUnderTheNamePart()
         Using form As Form1 = Load("jpeg", "pics/photo.jpg", True)
             Assert.Equal(jpegBytes, File.ReadAllBytes("photo.jpg"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckedWithoutOriginalFileNameShowsTheJpegAndWritesNothing()
+        Using form As Form1 = Load("jpeg", Nothing, True)
+            Assert.Equal(New Size(12, 7), form.JpegImage.Image.Size)
+            Assert.Equal({"image.xml"}, Directory.GetFiles(".").Select(AddressOf Path.GetFileName))
         End Using
     End Sub
 
